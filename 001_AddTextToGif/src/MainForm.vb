@@ -147,7 +147,7 @@ Public Class MainForm
 
         End If
     End Sub
-    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click, Button2.Click
         If previewform.IsDisposed Then
             ShowPreview()
         End If
@@ -329,14 +329,16 @@ Public Class MainForm
                 For i As Integer = 0 To intNumPages - 1
                     Application.DoEvents()
 
-                    ' Status 0 is Ok. A frame that fails to select is skipped without incrementing
-                    ' progress, and the bar is forced to full afterwards.
-                    If bImage.SelectActiveFrame(objDimension, i) = 0 Then
+                    ' SelectActiveFrame returns 0 under .NET and the frame's index under Mono, and
+                    ' throws when it fails. The bar is forced to full afterwards.
+                    If bImage.SelectActiveFrame(objDimension, i) >= 0 Then
 
                         ' Frame i is captioned at i × delay, so blinking follows playback time.
                         ' Frame 5 at 100 ms is drawn at 500 ms.
-                        PreviewGraphic(bImage, i * nDelayMilliSeconds)
-                        e1.AddFrame(bImage)
+                        ' A 32-bit copy is captioned, as GDI+ cannot draw on the indexed frames of a GIF.
+                        Dim frame As New Bitmap(bImage)
+                        PreviewGraphic(frame, i * nDelayMilliSeconds)
+                        e1.AddFrame(frame)
                         progress.ProgressBar1.Increment(1)
 
                     End If
