@@ -1,12 +1,11 @@
 // Stand-in for the outside screen-capture library ScapLIB, with the members that Dorrodex calls.
-// It grabs the set screen area at the set frame rate on a background thread, keeps each frame
-// JPEG-compressed, and writes the frames as .jpg files into the output folder on demand.
+// It grabs the set screen area at the set frame rate, keeps each frame JPEG-compressed, and
+// writes the frames as .jpg files into the output folder on demand.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
-using System.Threading;
 
 namespace ScapLIB
 {
@@ -46,60 +45,56 @@ namespace ScapLIB
 	{
 		internal static ScapCapture Capture;
 		private static readonly List<KeyValuePair<DateTime, byte[]>> frames = new List<KeyValuePair<DateTime, byte[]>>();
-		private static Thread worker;
-		private static volatile bool running;
+		// Grabs on the caller's window thread: Mono's System.Drawing shares the X connection of
+		// the windows, which another thread must not use.
+		private static System.Windows.Forms.Timer timer;
+		private static Bitmap bitmap;
 		private static DateTime started;
 		private static DateTime stopped;
 		private static double decompressionProgress;
 
 		public static void StartCapture()
 		{
-			lock (frames) frames.Clear();
+			frames.Clear();
 			decompressionProgress = 0;
+			bitmap = new Bitmap(Capture.Area.Width, Capture.Area.Height);
 			started = DateTime.Now;
-			running = true;
-			worker = new Thread(Grab) { IsBackground = true };
-			worker.Start();
+			stopped = DateTime.MaxValue;
+			timer = new System.Windows.Forms.Timer { Interval = 1 };
+			timer.Tick += (sender, e) => Grab();
+			timer.Start();
 		}
 
 		public static void StopCapture()
 		{
-			running = false;
-			worker?.Join();
+			timer.Dispose();
+			bitmap.Dispose();
 			stopped = DateTime.Now;
 		}
 
 		private static void Grab()
 		{
-			ScapCapture capture = Capture;
-			double interval = 1000.0 / capture.Fps;
-			using (var bitmap = new Bitmap(capture.Area.Width, capture.Area.Height))
+			DateTime taken = DateTime.Now;
 			using (Graphics g = Graphics.FromImage(bitmap))
+				g.CopyFromScreen(Capture.Area.Location, Point.Empty, Capture.Area.Size);
+			using (var jpeg = new MemoryStream())
 			{
-				for (int n = 0; running; n++)
-				{
-					double wait = n * interval - (DateTime.Now - started).TotalMilliseconds;
-					if (wait > 0)
-						Thread.Sleep((int)wait);
-					DateTime taken = DateTime.Now;
-					g.CopyFromScreen(capture.Area.Location, Point.Empty, capture.Area.Size);
-					using (var jpeg = new MemoryStream())
-					{
-						bitmap.Save(jpeg, ImageFormat.Jpeg);
-						lock (frames) frames.Add(new KeyValuePair<DateTime, byte[]>(taken, jpeg.ToArray()));
-					}
-				}
+				bitmap.Save(jpeg, ImageFormat.Jpeg);
+				frames.Add(new KeyValuePair<DateTime, byte[]>(taken, jpeg.ToArray()));
 			}
+			// The next frame is due at its place in the set frame rate.
+			DateTime due = started.AddMilliseconds(frames.Count * 1000.0 / Capture.Fps);
+			timer.Interval = Math.Max(1, (int)(due - DateTime.Now).TotalMilliseconds);
 		}
 
 		public static int GetCaptureCount()
 		{
-			lock (frames) return frames.Count;
+			return frames.Count;
 		}
 
 		public static double GetActualFPS()
 		{
-			double seconds = ((running ? DateTime.Now : stopped) - started).TotalSeconds;
+			double seconds = ((stopped < DateTime.Now ? stopped : DateTime.Now) - started).TotalSeconds;
 			return seconds > 0 ? Math.Round(GetCaptureCount() / seconds, 1) : 0;
 		}
 
@@ -109,14 +104,12 @@ namespace ScapLIB
 		/// </summary>
 		public static void DecompressCapture(bool flag)
 		{
-			KeyValuePair<DateTime, byte[]>[] captured;
-			lock (frames) captured = frames.ToArray();
-			for (int n = 0; n < captured.Length; n++)
+			for (int n = 0; n < frames.Count; n++)
 			{
 				string file = Path.Combine(Capture.OutputFolder, "frame" + n.ToString("D6") + ".jpg");
-				File.WriteAllBytes(file, captured[n].Value);
-				File.SetLastWriteTime(file, captured[n].Key);
-				decompressionProgress = (n + 1.0) / captured.Length;
+				File.WriteAllBytes(file, frames[n].Value);
+				File.SetLastWriteTime(file, frames[n].Key);
+				decompressionProgress = (n + 1.0) / frames.Count;
 			}
 			decompressionProgress = 1;
 		}
