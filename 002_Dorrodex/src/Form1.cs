@@ -34,6 +34,8 @@ namespace Dorrodex
 			FormClosed += new FormClosedEventHandler(Form1_FormClosed);
 			Load += new EventHandler(Form1_Load);
 			InitializeComponent();
+			screenShoter.Move += a_Move;
+			screenShoter.Resize += a_Resize;
 		}
 
 		private string WhatToDisplay = "";
@@ -82,6 +84,13 @@ namespace Dorrodex
 			nhieght = rect.Height;
 		}
 
+		private void button6_Click(object sender, EventArgs e)
+		{
+			screenShoter.ShowDialog();
+			rect = new Rectangle(screenShoter.Location, screenShoter.ClientRectangle.Size);
+			isAreaSelected = true;
+		}
+
 		private void button2_Click(object sender, EventArgs e)
 		{
 			try {
@@ -127,8 +136,8 @@ namespace Dorrodex
 				// The name uses only the hour, month, day and second, so two captures can produce
 				// the same name and the second one reuses the path.
 				filename = savetime.ToString("hhmmddss") + ".gif";
-				string filetocreate = textBox1.Text + "\\Captured" + filename;
-				filename = textBox1.Text + "\\Captured" + filename;
+				string filetocreate = Path.Combine(textBox1.Text, "Captured" + filename);
+				filename = Path.Combine(textBox1.Text, "Captured" + filename);
 				AnimatedGifEncoder e1 = new AnimatedGifEncoder();
 				e1.Start(filetocreate);
 				// A repeat count of 0 makes the GIF loop forever.
@@ -292,10 +301,11 @@ namespace Dorrodex
 				// TimeSpan.Seconds is only the seconds component (0-59), not the total, so this
 				// fires at 30 seconds. AutoStop is cleared first so that later ticks, which keep
 				// running while button2_Click pumps messages, do not stop the capture a second
-				// time.
+				// time. button2_Click runs after this tick, as Mono does not tick a timer again
+				// while its own tick runs.
 				if (TimeLapse.Seconds >= 30 & AutoStop) {
 					AutoStop = false;
-					button2_Click(null, EventArgs.Empty);
+					BeginInvoke(new EventHandler(button2_Click), null, EventArgs.Empty);
 				}
 				switch (WhatToDisplay) {
 					case "R":
