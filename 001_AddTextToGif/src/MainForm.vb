@@ -43,6 +43,7 @@ Public Class MainForm
         End If
         'close and dispose 
         If previewform IsNot Nothing Then
+            If previewform.PictureBox1.Image IsNot Nothing Then previewform.PictureBox1.Image.Dispose()
             previewform.Close()
             previewform.Dispose()
         End If
@@ -74,6 +75,7 @@ Public Class MainForm
             GifFileNameTextBox.Text = OpenFileDialog1.FileName
             bGifFileName = OpenFileDialog1.FileName
             Try
+                If bImage IsNot Nothing Then bImage.Dispose()
                 bImage = Image.FromFile(bGifFileName)
                 Button4.Enabled = True
                 Button5.Enabled = True
@@ -225,6 +227,12 @@ Public Class MainForm
                 g.DrawPath(outline, f)
 
                 g.DrawString(TextBox1.Text, FontDialog1.Font, textColor, newX, newY, StringFormat.GenericTypographic)
+
+                f.Dispose()
+                outline.Dispose()
+                textShadow.Dispose()
+                g.Dispose()
+                textColor.Dispose()
             End If
 
         Catch ex As Exception
@@ -277,6 +285,12 @@ Public Class MainForm
                 g.DrawPath(outline, f)
 
                 g.DrawString(TextBox2.Text, FontDialog2.Font, textColor, newX, newY, StringFormat.GenericTypographic)
+
+                f.Dispose()
+                outline.Dispose()
+                textShadow.Dispose()
+                g.Dispose()
+                textColor.Dispose()
             End If
 
 
@@ -304,7 +318,8 @@ Public Class MainForm
                 e1.Start(SaveFileDialog1.FileName)
 
                 ' Reloaded so captions are drawn onto a fresh copy of each frame rather than onto
-                ' the previously loaded image.
+                ' the previously loaded image, which is released first.
+                bImage.Dispose()
                 bImage = Image.FromFile(bGifFileName)
                 progress.Show()
                 progress.TopMost = True
