@@ -96,6 +96,8 @@ namespace Dorrodex
 			try {
 				Timer2.Enabled = false;
 				button2.Enabled = false;
+				// A stop by hand ends the recording, so the 30-second tick must not stop it again.
+				AutoStop = false;
 				isDecoded = false;
 				ScapLIB.ScapCore.StopCapture();
 
@@ -123,7 +125,8 @@ namespace Dorrodex
 				string tempoutdir = Path.GetTempPath();
 
 				DirectoryInfo ImagesFolder = new DirectoryInfo(textBox1.Text);
-				FileInfo[] ImageFiles = ImagesFolder.GetFiles("*.jpg", SearchOption.TopDirectoryOnly);
+				// Only the jpg files written since the recording started are this session's frames.
+				FileInfo[] ImageFiles = Array.FindAll(ImagesFolder.GetFiles("*.jpg", SearchOption.TopDirectoryOnly), f => f.LastWriteTime >= startTime);
 				Array.Sort<FileInfo>(ImageFiles, new DateCompareFileInfo());
 				// With zero jpg files, Maximum becomes -1; the ProgressBar setter then throws, and
 				// the outer catch shows the message and returns.
@@ -149,7 +152,12 @@ namespace Dorrodex
 				// depends on the ordering DateCompareFileInfo gives.
 				for (int i = ImageFiles.Length - 1; i >= 0; i--) {
 					System.Drawing.Image tmp = System.Drawing.Image.FromFile(ImageFiles[i].FullName);
-					e1.AddFrame(tmp);
+					try {
+						e1.AddFrame(tmp);
+					} catch {
+						tmp.Dispose();
+						throw;
+					}
 					try {
 						// Overrunning Maximum throws; the error is swallowed so encoding goes on.
 						progressBar1.Value += 1;
@@ -168,9 +176,8 @@ namespace Dorrodex
 				Cap = null;
 				FolderBrowserDialog1 = null;
 
-				// Every top-level jpg in the output folder is deleted, not only the frames
-				// captured in this session.
-				string[] Files = Directory.GetFiles(textBox1.Text, "*.jpg", SearchOption.TopDirectoryOnly);
+				// Only the frames captured in this session are deleted.
+				string[] Files = Array.ConvertAll(ImageFiles, f => f.FullName);
 				foreach (string file in Files) {
 					try {
 						File.Delete(file);

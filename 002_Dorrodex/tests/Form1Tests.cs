@@ -157,9 +157,29 @@ namespace Dorrodex.Tests
 		}
 
 		[Fact]
+		public void Stop_AsThe30SecondsPass_StopsOnce()
+		{
+			SelectAreaOverAWindow();
+			Click("button1");
+			Pump(500);
+			// Stopped by hand as the 30 seconds pass: the tick during decoding must not stop it again.
+			typeof(Form1).GetField("startTime", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(form, DateTime.Now.AddSeconds(-30));
+			Assert.Null(MessageOf("button2"));
+			Pump(1000);
+
+			Assert.Single(Directory.GetFiles(folder, "Captured*.gif"));
+			Assert.Empty(Directory.GetFiles(folder, "*.jpg"));
+			Assert.Single(form.OwnedForms.OfType<MainForm>());
+		}
+
+		[Fact]
 		public void Stop_MakesALoopingGifInCaptureOrder_AndOpensIt()
 		{
 			Form target = SelectAreaOverAWindow();
+			// The user's own picture in the output folder stays out of the GIF and in place.
+			string own = Path.Combine(folder, "own.jpg");
+			using (var picture = new Bitmap(Get<Rectangle>("rect").Width, Get<Rectangle>("rect").Height))
+				picture.Save(own, System.Drawing.Imaging.ImageFormat.Jpeg);
 			Click("button1");
 			// The window grows lighter while it is recorded.
 			for (int step = 0; step < 20; step++) {
@@ -170,7 +190,7 @@ namespace Dorrodex.Tests
 			int frames = ScapLIB.ScapCore.GetCaptureCount();
 
 			string gif = Directory.GetFiles(folder, "Captured*.gif").Single();
-			Assert.Empty(Directory.GetFiles(folder, "*.jpg"));
+			Assert.Equal(new[] { own }, Directory.GetFiles(folder, "*.jpg"));
 			using (var picture = SixLabors.ImageSharp.Image.Load<SixLabors.ImageSharp.PixelFormats.Rgb24>(gif)) {
 				var all = Enumerable.Range(0, picture.Frames.Count).Select(i => picture.Frames[i]).ToList();
 				Assert.Equal(frames, all.Count);
