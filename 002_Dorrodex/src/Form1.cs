@@ -1,5 +1,4 @@
 using System.Runtime.InteropServices;
-using System.Runtime.CompilerServices;
 using ScapLIB;
 using Gif.Components;
 using IView.UI.Forms;
@@ -34,8 +33,8 @@ namespace Dorrodex
 			FormClosed += new FormClosedEventHandler(Form1_FormClosed);
 			Load += new EventHandler(Form1_Load);
 			InitializeComponent();
-			screenShoter.Move += a_Move;
-			screenShoter.Resize += a_Resize;
+			screenShoter.Move += screenShoter_Move;
+			screenShoter.Resize += screenShoter_Resize;
 		}
 
 		private string WhatToDisplay = "";
@@ -44,20 +43,20 @@ namespace Dorrodex
 		private int locationx = 0;
 		private int locationy = 0;
 		private int lwidth = 0;
-		private int nhieght = 0;
+		private int nheight = 0;
 		private int i = 1;
 		[DllImport("User32.dll")]
 		public static extern IntPtr GetDC(IntPtr hwnd);
 		[DllImport("User32.dll")]
 		public static extern void ReleaseDC(IntPtr hwnd, IntPtr dc);
-		private void a_Move(object sender, EventArgs e)
+		private void screenShoter_Move(object sender, EventArgs e)
 		{
-			getselectarea(RuntimeHelpers.GetObjectValue(sender));
+			getselectarea(sender);
 		}
 
-		private void a_Resize(object sender, EventArgs e)
+		private void screenShoter_Resize(object sender, EventArgs e)
 		{
-			getselectarea(RuntimeHelpers.GetObjectValue(sender));
+			getselectarea(sender);
 		}
 
 		/// <summary>
@@ -66,22 +65,14 @@ namespace Dorrodex
 		/// </summary>
 		private void getselectarea(object sender)
 		{
-			Rectangle rect;
-			var location = default(Point);
-			var location1 = default(Point);
-			var location2 = default(Point);
-			var location3 = default(Point);
 			ScreenShot currentControl = sender as ScreenShot;
-			rect = currentControl.ClientRectangle;
-			location = currentControl.Location;
-			location2 = currentControl.Location;
-			label5.Text = "Selected Area X:" + location2.X + ", Y:" + location2.Y + ", Width:" + rect.Width + ", Height:" + rect.Height;
-			location1 = currentControl.Location;
-			locationx = location1.X;
-			location3 = currentControl.Location;
-			locationy = location3.Y;
+			Rectangle rect = currentControl.ClientRectangle;
+			Point location = currentControl.Location;
+			label5.Text = "Selected Area X:" + location.X + ", Y:" + location.Y + ", Width:" + rect.Width + ", Height:" + rect.Height;
+			locationx = location.X;
+			locationy = location.Y;
 			lwidth = rect.Width;
-			nhieght = rect.Height;
+			nheight = rect.Height;
 		}
 
 		private void button6_Click(object sender, EventArgs e)
@@ -122,8 +113,6 @@ namespace Dorrodex
 
 				label4.Text = "Creating Gif";
 
-				string tempoutdir = Path.GetTempPath();
-
 				DirectoryInfo ImagesFolder = new DirectoryInfo(textBox1.Text);
 				// Only the jpg files written since the recording started are this session's frames.
 				FileInfo[] ImageFiles = Array.FindAll(ImagesFolder.GetFiles("*.jpg", SearchOption.TopDirectoryOnly), f => f.LastWriteTime >= startTime);
@@ -134,8 +123,7 @@ namespace Dorrodex
 				progressBar1.Value = 0;
 				DecompProgressBar.Visible = false;
 				progressBar1.Visible = true;
-				DateTime savetime = default(DateTime);
-				savetime = DateTime.Now;
+				DateTime savetime = DateTime.Now;
 				// The name uses only the hour, month, day and second, so two captures can produce
 				// the same name and the second one reuses the path.
 				filename = savetime.ToString("hhmmddss") + ".gif";
@@ -245,8 +233,7 @@ namespace Dorrodex
 					wid = offwidth;
 					heg = offheight;
 
-					decimal Fr = 0;
-					Fr = numericUpDown1.Value;
+					decimal Fr = numericUpDown1.Value;
 
 					// int.Parse on the decimal's text works only while the control holds whole
 					// numbers; its minimum is 10 and its start value is 25.
@@ -276,24 +263,19 @@ namespace Dorrodex
 		{
 			FolderBrowserDialog1 = new FolderBrowserDialog();
 
-			var _with1 = FolderBrowserDialog1;
-
-			DialogResult result = _with1.ShowDialog();
+			DialogResult result = FolderBrowserDialog1.ShowDialog();
 
 			if (result == DialogResult.OK) {
-				textBox1.Text = _with1.SelectedPath;
+				textBox1.Text = FolderBrowserDialog1.SelectedPath;
 			}
 		}
 
 		private void Timer1_Tick(object sender, EventArgs e)
 		{
 			try {
-				int framecount = 0;
-				double actualFPS = 0;
-
-				framecount = ScapLIB.ScapCore.GetCaptureCount();
+				int framecount = ScapLIB.ScapCore.GetCaptureCount();
 				label1.Text = "Frame Count: " + framecount;
-				actualFPS = ScapLIB.ScapCore.GetActualFPS();
+				double actualFPS = ScapLIB.ScapCore.GetActualFPS();
 				label2.Text = "FPS: " + actualFPS;
 
 				// The progress fraction is scaled to 0-100; a value outside the bar's range
@@ -301,16 +283,14 @@ namespace Dorrodex
 				DecompProgressBar.Value = checked((int)Math.Round(ScapLIB.ScapCore.GetDecompressionProgress() * 100.0d));
 				EncodeProgressBar.Value = checked((int)Math.Round(ScapLIB.ScapCore.GetEncodeProgress() * 100.0d));
 
-				DateTime Status = default(DateTime);
-				Status = DateTime.Now;
-				TimeSpan TimeLapse = default(TimeSpan);
-				TimeLapse = Status.Subtract(startTime);
+				DateTime Status = DateTime.Now;
+				TimeSpan TimeLapse = Status.Subtract(startTime);
 				// TimeSpan.Seconds is only the seconds component (0-59), not the total, so this
 				// fires at 30 seconds. AutoStop is cleared first so that later ticks, which keep
 				// running while button2_Click pumps messages, do not stop the capture a second
 				// time. button2_Click runs after this tick, as Mono does not tick a timer again
 				// while its own tick runs.
-				if (TimeLapse.Seconds >= 30 & AutoStop) {
+				if (TimeLapse.Seconds >= 30 && AutoStop) {
 					AutoStop = false;
 					BeginInvoke(new EventHandler(button2_Click), null, EventArgs.Empty);
 				}
