@@ -17,7 +17,6 @@ Public Class MainForm
     Public gblheight As String
 
     Private Sub Previewupdate()
-        Static nPos As Integer = 0
         If Not previewform.IsDisposed Then
             If previewform.PictureBox2.Image IsNot Nothing Then
                 ' The timer runs every 50 ms, so each previous overlay bitmap is disposed before
@@ -375,8 +374,6 @@ Public Class MainForm
     End Sub
 
     Private Sub UpdateProgressImage()
-
-        gblfile = gblfile
 
         progress.TextBox1.Text = gblfile
 
