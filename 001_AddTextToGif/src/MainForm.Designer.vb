@@ -51,7 +51,7 @@ Partial Class MainForm
         Me.ColorBox = New System.Windows.Forms.PictureBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.btntopleft = New System.Windows.Forms.Button
-        Me.tntopright = New System.Windows.Forms.Button
+        Me.btntopright = New System.Windows.Forms.Button
         Me.btntopdown = New System.Windows.Forms.Button
         Me.btntop = New System.Windows.Forms.Button
         Me.btntopup = New System.Windows.Forms.Button
@@ -334,16 +334,16 @@ Partial Class MainForm
         Me.btntopleft.UseVisualStyleBackColor = True
         Me.btntopleft.Visible = False
         '
-        'tntopright
+        'btntopright
         '
-        Me.tntopright.Location = New System.Drawing.Point(42, 382)
-        Me.tntopright.Margin = New System.Windows.Forms.Padding(2)
-        Me.tntopright.Name = "tntopright"
-        Me.tntopright.Size = New System.Drawing.Size(16, 17)
-        Me.tntopright.TabIndex = 21
-        Me.tntopright.Text = "^"
-        Me.tntopright.UseVisualStyleBackColor = True
-        Me.tntopright.Visible = False
+        Me.btntopright.Location = New System.Drawing.Point(42, 382)
+        Me.btntopright.Margin = New System.Windows.Forms.Padding(2)
+        Me.btntopright.Name = "btntopright"
+        Me.btntopright.Size = New System.Drawing.Size(16, 17)
+        Me.btntopright.TabIndex = 21
+        Me.btntopright.Text = "^"
+        Me.btntopright.UseVisualStyleBackColor = True
+        Me.btntopright.Visible = False
         '
         'btntopdown
         '
@@ -612,7 +612,7 @@ Partial Class MainForm
         Me.ClientSize = New System.Drawing.Size(492, 278)
         Me.Controls.Add(Me.btntopleft)
         Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.tntopright)
+        Me.Controls.Add(Me.btntopright)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.btntopdown)
         Me.Controls.Add(Me.Button5)
@@ -689,7 +689,7 @@ Partial Class MainForm
     Friend WithEvents XTextBox2 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents btntopleft As System.Windows.Forms.Button
-    Friend WithEvents tntopright As System.Windows.Forms.Button
+    Friend WithEvents btntopright As System.Windows.Forms.Button
     Friend WithEvents btntopdown As System.Windows.Forms.Button
     Friend WithEvents btntop As System.Windows.Forms.Button
     Friend WithEvents btntopup As System.Windows.Forms.Button

@@ -90,7 +90,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub ColorBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChooseColorButton.Click
+    Private Sub ChooseColorButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChooseColorButton.Click
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ColorBox.BackColor = ColorDialog1.Color
         End If
@@ -141,7 +141,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub FontButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChooseFontButton.Click
+    Private Sub ChooseFontButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChooseFontButton.Click
         If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             Label_Font_Top.Text = FontDialog1.Font.Name & "," & FontDialog1.Font.Size
@@ -161,39 +161,39 @@ Public Class MainForm
     ''' </summary>
     Private Sub PreviewGraphic(ByVal bitmap As Image, ByVal millisec As Int32)
         Dim nowTime, nowTime1 As Int32
-        Dim outlierOff As Boolean
+        Dim captionShown As Boolean
         Try
             nowTime = millisec
 
             If chkTopTimerEnable.Checked = False Then
-                outlierOff = True
+                captionShown = True
             End If
 
             If chkTopTimerEnable.Checked = True Then
 
-                outlierOff = False
+                captionShown = False
                 ' Blink phase: starting in the off phase, subtract off and on intervals in turn
                 ' until the time is used up, then flip once more. With on=1, off=1 and
                 ' millisec=1500: 1500-1000=500, then 500-1000=-500, so the caption is drawn. At
                 ' 500 it is hidden. At 0 the loop is skipped and it is drawn. At exactly 1000 the
                 ' remainder is 0, so it stays hidden.
                 While nowTime > 0
-                    If outlierOff Then
+                    If captionShown Then
                         nowTime -= udTopOnInterval.Value * 1000
                     Else
                         nowTime -= udTopOffInterval.Value * 1000
                     End If
-                    outlierOff = Not outlierOff
+                    captionShown = Not captionShown
                 End While
                 'now time is position of tick.
-                outlierOff = Not outlierOff
+                captionShown = Not captionShown
 
             End If
 
 
-            ' Both captions share outlierOff. The bottom caption resets it before use, so its
+            ' Both captions share captionShown. The bottom caption resets it before use, so its
             ' state never depends on the top caption.
-            If outlierOff Then
+            If captionShown Then
 
 
                 Dim newX As Int32 = Convert.ToInt32(XTextBox.Text)
@@ -240,25 +240,25 @@ Public Class MainForm
         Try
             nowTime1 = millisec
             If chkBottomTimerEnable.Checked = False Then
-                outlierOff = True
+                captionShown = True
             End If
 
             If chkBottomTimerEnable.Checked = True Then
 
-                outlierOff = False
+                captionShown = False
                 While nowTime1 > 0
-                    If outlierOff Then
+                    If captionShown Then
                         nowTime1 -= udBottomOnInterval.Value * 1000
                     Else
                         nowTime1 -= udBottomOffInterval.Value * 1000
                     End If
-                    outlierOff = Not outlierOff
+                    captionShown = Not captionShown
                 End While
                 'now time is position of tick.
-                outlierOff = Not outlierOff
+                captionShown = Not captionShown
             End If
 
-            If outlierOff Then
+            If captionShown Then
 
                 Dim newX As Int32 = Convert.ToInt32(XTextBox2.Text)
                 Dim newY As Int32 = Convert.ToInt32(YTextBox2.Text)
@@ -418,7 +418,7 @@ Public Class MainForm
     End Sub
 
 
-    Private Sub FontButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChooseFontButton2.Click
+    Private Sub ChooseFontButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChooseFontButton2.Click
         If FontDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             Label_Font_Bottom.Text = FontDialog2.Font.Name & "," & FontDialog2.Font.Size
@@ -463,7 +463,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub Timer1_Tick_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Previewupdate()
 
     End Sub
@@ -476,7 +476,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTopTimerEnable.CheckedChanged
+    Private Sub chkTopTimerEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTopTimerEnable.CheckedChanged
 
     End Sub
 
@@ -492,11 +492,11 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorBox.Click
+    Private Sub ColorBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorBox.Click
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBottomTimerEnable.CheckedChanged
+    Private Sub chkBottomTimerEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBottomTimerEnable.CheckedChanged
 
     End Sub
 
