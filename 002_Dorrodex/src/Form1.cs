@@ -128,7 +128,7 @@ namespace Dorrodex
 				// the same name and the second one reuses the path.
 				filename = savetime.ToString("hhmmddss") + ".gif";
 				string filetocreate = Path.Combine(textBox1.Text, "Captured" + filename);
-				filename = Path.Combine(textBox1.Text, "Captured" + filename);
+				filename = filetocreate;
 				AnimatedGifEncoder e1 = new AnimatedGifEncoder();
 				e1.Start(filetocreate);
 				// A repeat count of 0 makes the GIF loop forever.
@@ -139,24 +139,18 @@ namespace Dorrodex
 				// Frames are added from the last sorted file to the first, so the frame order
 				// depends on the ordering DateCompareFileInfo gives.
 				for (int i = ImageFiles.Length - 1; i >= 0; i--) {
-					System.Drawing.Image tmp = System.Drawing.Image.FromFile(ImageFiles[i].FullName);
-					try {
+					// Each image is disposed after AddFrame, also when AddFrame throws, so its file is
+					// released before the jpg deletion below.
+					using (System.Drawing.Image tmp = System.Drawing.Image.FromFile(ImageFiles[i].FullName)) {
 						e1.AddFrame(tmp);
-					} catch {
-						tmp.Dispose();
-						throw;
-					}
-					try {
-						// Overrunning Maximum throws; the error is swallowed so encoding goes on.
-						progressBar1.Value += 1;
-					} catch (Exception ex) {
-					}
+						try {
+							// Overrunning Maximum throws; the error is swallowed so encoding goes on.
+							progressBar1.Value += 1;
+						} catch (Exception ex) {
+						}
 
-					Application.DoEvents();
-
-					// Each image is disposed after AddFrame so its file is released before the jpg
-					// deletion below.
-					tmp.Dispose();
+						Application.DoEvents();
+					}
 				}
 
 				e1.Finish();
